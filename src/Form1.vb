@@ -666,6 +666,7 @@ L0:
             GroupBox5.Visible = False
             GroupBox9.Visible = False
             GroupBox6.Visible = False
+            GroupBox10.Visible = False
             GroupBox11.Visible = False
             GroupBox12.Visible = False
 
