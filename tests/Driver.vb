@@ -1,3 +1,5 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Drives Form1 as a user does: picks a fractal, moves a slider, clicks a button, and reads what
 ''' the preview and the CorelDRAW document then hold.
@@ -6,7 +8,6 @@ Module Driver
     Function Open() As Form1
         Dim f As New Form1
         f.Show()
-        System.Windows.Forms.Application.DoEvents()
         Return f
     End Function
 
@@ -42,7 +43,8 @@ Module Driver
         Return shapes.Skip(before).ToList()
     End Function
 
-    Function Nodes(ByVal shapes As List(Of Shape)) As Integer
-        Return shapes.Sum(Function(s) s.Curve.Nodes.Count)
+    ''' <summary>The progress window ("Realization") is not on screen.</summary>
+    Function ProgressHidden() As Boolean
+        Return Not System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Any(Function(w) w.Text = "Realization" AndAlso w.Visible)
     End Function
 End Module
