@@ -82,7 +82,6 @@ Public Class ShapeRange
     ''' <summary>Mirrors the nodes about the horizontal centre line of the range's bounding box.</summary>
     Public Sub Flip(ByVal axes As cdrFlipAxes)
         Dim all As List(Of Node) = Me.SelectMany(Function(s) s.Curve.Nodes.List).ToList()
-        If all.Count = 0 Then Return
         Dim sum As Double = all.Min(Function(n) n.Y) + all.Max(Function(n) n.Y)
         For Each n As Node In all
             n.Y = sum - n.Y
