@@ -276,6 +276,7 @@ L0:
 
     Private Sub picCanvas_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picCanvas.Paint
         Me.Cursor = Cursors.WaitCursor
+        Dim shown As Bitmap = m_Bm
         Dim depth As Integer
         ' Each flag is set just before Invalidate by the control that changed, so only that
         ' fractal is rebuilt on this paint.
@@ -442,6 +443,7 @@ L0:
 
         ' With the flags cleared, any later paint draws nothing new, and picCanvas keeps showing
         ' the last bitmap.
+        If m_Bm IsNot shown Then shown?.Dispose()
         Me.Cursor = Cursors.Default
         IsSeprCur = False
         IsHilbCur = False
@@ -1226,7 +1228,7 @@ L0:
             START_ANGLE = 0
         End If
         If corners = 8 Then
-            Radius = 0.3
+            Radius = 0.3333333333333333 '1 / 3
             START_ANGLE = 0
         End If
         Dim Px(corners - 1) As Double

@@ -41,6 +41,12 @@ Public Class DrawTests
                                    Assert.True(s.Curve.Closed)
                                    Assert.Equal({255, 255, 255}, {s.Fill.UniformColor.Red, s.Fill.UniformColor.Green, s.Fill.UniformColor.Blue})
                                End Sub)
+            ' Eight corners: each child is a third of its parent, as in the preview.
+            Slide(f, f.TrackBar6, 8)
+            Slide(f, f.TrackBar11, 2)
+            shapes = Draw(f.Button2)
+            Dim width = Function(s As Shape) Enumerable.Range(1, s.Curve.Nodes.Count).Max(Function(i) s.Curve.Nodes.Item(i).X) - Enumerable.Range(1, s.Curve.Nodes.Count).Min(Function(i) s.Curve.Nodes.Item(i).X)
+            Assert.Equal(1 / 3, width(shapes(0)) / width(shapes(8)), 6)
         End Using
     End Sub
 
