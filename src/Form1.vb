@@ -1374,7 +1374,7 @@ L0:
         End If
     End Sub
 
-    Private Sub FractalDarw(ByVal x As Integer, ByVal y As Integer, ByVal l As Integer)
+    Private Sub FractalDraw(ByVal x As Integer, ByVal y As Integer, ByVal l As Integer)
         cdrApp.ActiveDocument.Unit = cdrUnit.cdrMillimeter 'Единицы измерения в РАЗМЕРЕ мм (cdrMillimeter)
         Dim n As Integer = Me.Label4.Text
         If l >= n Then
@@ -1399,11 +1399,11 @@ L0:
             prg.Value = jq
             jq = jq + 1
 
-            FractalDarw(x + l, y - l \ 2, l)
-            FractalDarw(x + l, y + l \ 2, l)
+            FractalDraw(x + l, y - l \ 2, l)
+            FractalDraw(x + l, y + l \ 2, l)
 
-            FractalDarw(x - l, y - l \ 2, l)
-            FractalDarw(x - l, y + l \ 2, l)
+            FractalDraw(x - l, y - l \ 2, l)
+            FractalDraw(x - l, y + l \ 2, l)
         End If
     End Sub
 
@@ -1581,7 +1581,7 @@ L0:
         showProg(cnt, "Realization")
         prg.Value = 0
 
-        FractalDarw(175, 175, 176)
+        FractalDraw(175, 175, 176)
         jq = 0
 L0:
         stopped()
