@@ -16,10 +16,10 @@ Public Class Form1
     ''' One flag per fractal. The paint handler draws each flag that is set and then clears all of
     ''' them.
     ''' </summary>
-    Private IsSeprCur As Boolean = False
+    Private IsSerpCur As Boolean = False
     Private IsHilbCur As Boolean = False
-    Private IsSeprTri As Boolean = False
-    Private IsSeprCap As Boolean = False
+    Private IsSerpTri As Boolean = False
+    Private IsSerpCap As Boolean = False
     Private IsSpiralSquare As Boolean = False
     Private IsStar As Boolean = False
     Private IsHfract As Boolean = False
@@ -58,7 +58,7 @@ Public Class Form1
     End Sub
 
     Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
-        IsSeprCur = True
+        IsSerpCur = True
         Label3.Text = TrackBar1.Value
         Me.picCanvas.Invalidate()
     End Sub
@@ -280,7 +280,7 @@ L0:
         Dim depth As Integer
         ' Each flag is set just before Invalidate by the control that changed, so only that
         ' fractal is rebuilt on this paint.
-        If IsSeprCur = True Then
+        If IsSerpCur = True Then
             depth = Integer.Parse(Label3.Text)
             ' A new 350×350 bitmap matches picCanvas's size, and the picture is replaced on every
             ' preview.
@@ -307,7 +307,7 @@ L0:
             Hilbert(gr, depth2, dx, 0)
             gr.Dispose()
         End If
-        If IsSeprTri = True Then
+        If IsSerpTri = True Then
             m_Bm = New Bitmap(350, 350)
             Dim gr As Graphics = Graphics.FromImage(m_Bm)
             picCanvas.Image = m_Bm
@@ -320,7 +320,7 @@ L0:
             SerpTri(gr, x1, y1, x2, y2, x3, y3, depthTri)
             gr.Dispose()
         End If
-        If IsSeprCap = True Then
+        If IsSerpCap = True Then
             m_Bm = New Bitmap(350, 350)
             Dim gr As Graphics = Graphics.FromImage(m_Bm)
             picCanvas.Image = m_Bm
@@ -445,10 +445,10 @@ L0:
         ' the last bitmap.
         If m_Bm IsNot shown Then shown?.Dispose()
         Me.Cursor = Cursors.Default
-        IsSeprCur = False
+        IsSerpCur = False
         IsHilbCur = False
-        IsSeprTri = False
-        IsSeprCap = False
+        IsSerpTri = False
+        IsSerpCap = False
         IsSpiralSquare = False
         IsStar = False
         IsHfract = False
@@ -672,7 +672,7 @@ L0:
             GroupBox11.Visible = False
             GroupBox12.Visible = False
 
-            IsSeprCur = True
+            IsSerpCur = True
             Me.picCanvas.Invalidate()
         End If
 
@@ -720,7 +720,7 @@ L0:
             GroupBox10.Visible = False
             GroupBox11.Visible = False
             GroupBox12.Visible = False
-            IsSeprTri = True
+            IsSerpTri = True
             Me.picCanvas.Invalidate()
         End If
 
@@ -742,7 +742,7 @@ L0:
             GroupBox10.Visible = False
             GroupBox11.Visible = False
             GroupBox12.Visible = False
-            IsSeprCap = True
+            IsSerpCap = True
             Me.picCanvas.Invalidate()
         End If
 
@@ -911,7 +911,7 @@ L0:
 
 
     Private Sub TrackBar3_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar3.Scroll
-        IsSeprTri = True
+        IsSerpTri = True
         Label8.Text = TrackBar3.Value
         Me.picCanvas.Invalidate()
     End Sub
@@ -1072,7 +1072,7 @@ L0:
     End Sub
 
     Private Sub TrackBar4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar4.Scroll
-        IsSeprCap = True
+        IsSerpCap = True
         Label11.Text = TrackBar4.Value
         Me.picCanvas.Invalidate()
     End Sub
