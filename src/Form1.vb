@@ -325,9 +325,9 @@ L0:
             Dim gr As Graphics = Graphics.FromImage(m_Bm)
             picCanvas.Image = m_Bm
             gr.Clear(picCanvas.BackColor)
-            Dim num As Integer = Integer.Parse(Label11.Text)
+            Dim depthCap As Integer = Integer.Parse(Label11.Text)
             gr.DrawRectangle(Pens.Black, 0, 0, 350, 350)
-            serpcap(gr, 0, 0, 350, 350, num)
+            serpcap(gr, 0, 0, 350, 350, depthCap)
             gr.Dispose()
         End If
         If IsSpiralSquare = True Then
@@ -1095,13 +1095,13 @@ L0:
         showProg(cnt, "Realization")
         prg.Value = 0
 
-        Dim num As Integer = Integer.Parse(Label11.Text)
+        Dim depth As Integer = Integer.Parse(Label11.Text)
         Dim sh As Shape
         sh = cdrApp.ActiveLayer.CreateRectangle(0, 0, 350, 350)
         ' Button6 declares no local jq, so the outer rectangle advances the shared counter.
         prg.Value = jq
         jq = jq + 1
-        serpcapDraw(0, 0, 350, 350, num)
+        serpcapDraw(0, 0, 350, 350, depth)
         ' The shared counter is reset so the next run's progress bar starts at 0.
         jq = 0
 L0:
