@@ -357,7 +357,7 @@ L0:
             Dim maxi As Integer = 1280
             Dim r As Double = Label13.Text
             Dim s As Double = 300
-            Dim dc As Double = 2.5132741228718345
+            Dim dc As Double = Math.PI * 4 / 5
             Dim n As Double = 4
             Dim f As Double = 0
             Dim x1, x2 As Double
@@ -1152,7 +1152,7 @@ L0:
             START_ANGLE = 18
         End If
         If corners = 6 Then
-            Radius = 0.3333333333333333 '1 / 3
+            Radius = 1 / 3
             START_ANGLE = 0
         End If
         If corners = 7 Then
@@ -1160,7 +1160,7 @@ L0:
             START_ANGLE = 0
         End If
         If corners = 8 Then
-            Radius = 0.3333333333333333 '1 / 3
+            Radius = 1 / 3
             START_ANGLE = 0
         End If
         Dim points(corners - 1) As Point
@@ -1220,7 +1220,7 @@ L0:
             START_ANGLE = 18
         End If
         If corners = 6 Then
-            Radius = 0.3333333333333333 '1 / 3
+            Radius = 1 / 3
             START_ANGLE = 0
         End If
         If corners = 7 Then
@@ -1228,7 +1228,7 @@ L0:
             START_ANGLE = 0
         End If
         If corners = 8 Then
-            Radius = 0.3333333333333333 '1 / 3
+            Radius = 1 / 3
             START_ANGLE = 0
         End If
         Dim Px(corners - 1) As Double
@@ -1530,7 +1530,7 @@ L0:
         Dim maxi As Integer = 1280
         Dim r As Double = Label13.Text
         Dim s As Double = 300
-        Dim dc As Double = 2.5132741228718345
+        Dim dc As Double = Math.PI * 4 / 5
         Dim n As Double = 4
         Dim f As Double = 0
         Dim x1, x2 As Double
