@@ -951,7 +951,7 @@ L0:
         objSh.Curve.Closed = True
 
 
-        SerpTriDraw(x1, y1, x2, y2, x3, y3, (depth))
+        SerpTriDraw(x1, y1, x2, y2, x3, y3, depth)
 
 L0:
         stopped()
@@ -1116,17 +1116,17 @@ L0:
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ListBox1.Items.Clear()
-        ListBox1.Items.Add(("Sierpinski curve"))
-        ListBox1.Items.Add(("Sierpinski triangle"))
-        ListBox1.Items.Add(("Sierpinski carpet"))
-        ListBox1.Items.Add(("Hilbert curve"))
-        ListBox1.Items.Add(("H fractal"))
-        ListBox1.Items.Add(("Spiral square"))
-        ListBox1.Items.Add(("Star fractal"))
-        ListBox1.Items.Add(("Ternary tree"))
-        ListBox1.Items.Add(("Polygons fractal"))
-        ListBox1.Items.Add(("Fern"))
-        ListBox1.Items.Add(("Pythagoras tree"))
+        ListBox1.Items.Add("Sierpinski curve")
+        ListBox1.Items.Add("Sierpinski triangle")
+        ListBox1.Items.Add("Sierpinski carpet")
+        ListBox1.Items.Add("Hilbert curve")
+        ListBox1.Items.Add("H fractal")
+        ListBox1.Items.Add("Spiral square")
+        ListBox1.Items.Add("Star fractal")
+        ListBox1.Items.Add("Ternary tree")
+        ListBox1.Items.Add("Polygons fractal")
+        ListBox1.Items.Add("Fern")
+        ListBox1.Items.Add("Pythagoras tree")
         ' The About panel is the one shown before any fractal is picked.
         GroupBox11.Visible = True
     End Sub
