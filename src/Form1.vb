@@ -353,7 +353,6 @@ L0:
 
         If IsStar = True Then
             Dim i As Integer
-            Dim d As Double
             Dim maxi As Integer = 1280
             Dim r As Double = Label13.Text
             Dim s As Double = 300
@@ -462,7 +461,6 @@ L0:
     ''' l·√2 at u+45°. Points are rounded to Integers.
     ''' </summary>
     Private Sub LineTo1tRec(ByVal gr As Graphics, ByVal x1 As Integer, ByVal y1 As Integer, ByVal l As Double, ByVal u As Double)
-        Dim uGraded As Double = Me.Label31.Text * Math.PI / 180
         Dim x2 As Integer = x1 + l * Math.Cos(u)
         Dim y2 As Integer = y1 - l * Math.Sin(u)
         Dim x3 As Integer = x1 + l * Math.Sqrt(2) * Math.Cos(u + Math.PI / 4)
@@ -478,7 +476,6 @@ L0:
 
     End Sub
     Private Sub LineTo1tRecDraw(ByVal x1 As Double, ByVal y1 As Double, ByVal l As Double, ByVal u As Double, ByVal sr As ShapeRange)
-        Dim uGraded As Double = Me.Label31.Text * Math.PI / 180
         Dim x2 As Double = x1 + l * Math.Cos(u)
         Dim y2 As Double = y1 - l * Math.Sin(u)
         Dim x3 As Double = x1 + l * Math.Sqrt(2) * Math.Cos(u + Math.PI / 4)
@@ -500,7 +497,6 @@ L0:
     End Sub
     Private Sub DrawPithTreeRecDraw(ByVal x As Double, ByVal y As Double, ByVal l As Double, ByVal u As Double, ByVal sr As ShapeRange)
         Dim n As Double = Me.Label29.Text
-        Dim uGraded As Double = Me.Label31.Text * Math.PI / 180
         If l > n Then
             LineTo1tRecDraw(x, y, l, u, sr)
             ' The two children sit on the square's far side, each 1/√2 smaller and tilted ±45°.
@@ -512,7 +508,6 @@ L0:
 
     Private Sub DrawPithTreeRec(ByVal gr As Graphics, ByVal x As Integer, ByVal y As Integer, ByVal l As Double, ByVal u As Double)
         Dim n As Double = Me.Label29.Text
-        Dim uGraded As Double = Me.Label31.Text * Math.PI / 180
         If l > n Then
             LineTo1tRec(gr, x, y, l, u)
             DrawPithTreeRec(gr, x - l * Math.Sin(u), y - l * Math.Cos(u), l / Math.Sqrt(2), u + Math.PI / 4)
@@ -995,7 +990,7 @@ L0:
 
         HilbertDraw(depth2, dx, 0, objSP)
 
-        Dim objSh As Shape = cdrApp.ActiveLayer.CreateCurve(cv)
+        cdrApp.ActiveLayer.CreateCurve(cv)
         jq = 0
 
 L0:
@@ -1054,7 +1049,7 @@ L0:
             Dim x22 As Double = x1 / 3 + 2 * x2 / 3
             Dim y11 As Double = 2 * y1 / 3 + y2 / 3
             Dim y22 As Double = y1 / 3 + 2 * y2 / 3
-            Dim z As Shape = cdrApp.ActiveLayer.CreateRectangle2(x11, y11, x22 - x11, y22 - y11)
+            cdrApp.ActiveLayer.CreateRectangle2(x11, y11, x22 - x11, y22 - y11)
             prg.Value = jq
             jq = jq + 1
 
@@ -1096,8 +1091,7 @@ L0:
         prg.Value = 0
 
         Dim depth As Integer = Integer.Parse(Label11.Text)
-        Dim sh As Shape
-        sh = cdrApp.ActiveLayer.CreateRectangle(0, 0, 350, 350)
+        cdrApp.ActiveLayer.CreateRectangle(0, 0, 350, 350)
         ' Button6 declares no local jq, so the outer rectangle advances the shared counter.
         prg.Value = jq
         jq = jq + 1
@@ -1526,7 +1520,6 @@ L0:
         cdrApp.ActiveDocument.Unit = cdrUnit.cdrMillimeter 'Единицы измерения в РАЗМЕРЕ мм (cdrMillimeter)
         Cursor = Cursors.WaitCursor
         Dim i As Integer
-        Dim d As Double
         Dim maxi As Integer = 1280
         Dim r As Double = Label13.Text
         Dim s As Double = 300
